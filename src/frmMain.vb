@@ -101,7 +101,7 @@ Partial Public Class frmMain
                             End If
                     End Select
 
-                    If metaEncodeName <> "" AndAlso metaEncodeName <> _EncodeType.WebName Then
+                    If My.Settings.warnUnmatchCharset AndAlso metaEncodeName <> "" AndAlso metaEncodeName <> _EncodeType.WebName Then
                         Dim message As String = String.Format("自動判別した文字コードは{0}ですが、METAタグのCHARSETに{1}が設定されています。", dispEncodeName, metaEncodeName)
                         MessageBox.Show(message, "警告", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     End If
@@ -196,7 +196,7 @@ Partial Public Class frmMain
                             End If
                     End Select
 
-                    If metaEncodeName <> "" AndAlso metaEncodeName <> _EncodeType.WebName Then
+                    If My.Settings.warnUnmatchCharset AndAlso metaEncodeName <> "" AndAlso metaEncodeName <> _EncodeType.WebName Then
                         Dim message As String = String.Format("自動判別した文字コードは{0}ですが、METAタグのCHARSETに{1}が設定されています。", dispEncodeName, metaEncodeName)
                         MessageBox.Show(message, "警告", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     End If
@@ -276,7 +276,7 @@ Partial Public Class frmMain
 
                     ' Compared case-insensitively because WebName is lowercase, such as
                     ' "shift_jis", while tags often write "Shift_JIS".
-                    If metaEncodeName <> "" AndAlso UCase(metaEncodeName) <> UCase(_EncodeType.WebName) Then
+                    If My.Settings.warnUnmatchCharset AndAlso metaEncodeName <> "" AndAlso UCase(metaEncodeName) <> UCase(_EncodeType.WebName) Then
                         Dim message As String = String.Format("自動判別した文字コードは{0}ですが、METAタグのCHARSETに{1}が設定されています。", dispEncodeName, metaEncodeName)
                         MessageBox.Show(message, "警告", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     End If
@@ -567,8 +567,12 @@ Partial Public Class frmMain
                     .AutoResizeColumns()
                     .AutoResizeRowHeadersWidth(DataGridViewRowHeadersWidthSizeMode.AutoSizeToAllHeaders)
                     .TopLeftHeaderCell.Value = "#"
+                    ' SelectAll leaves the rows unselected under Mono in RowHeaderSelect mode, so each
+                    ' row is selected itself; the runs write pages for selected rows only.
                     If My.Settings.selectAllWhenRead Then
-                        .SelectAll()
+                        For Each row As DataGridViewRow In .Rows
+                            row.Selected = True
+                        Next
                     End If
                     ' cnt_HeaderCol now holds the field count of the last record read. This loop
                     ' relies on it equalling the column count of the first record.
@@ -742,8 +746,12 @@ Partial Public Class frmMain
                     .AutoResizeColumns()
                     .AutoResizeRowHeadersWidth(DataGridViewRowHeadersWidthSizeMode.AutoSizeToAllHeaders)
                     .TopLeftHeaderCell.Value = "#"
+                    ' SelectAll leaves the rows unselected under Mono in RowHeaderSelect mode, so each
+                    ' row is selected itself; the runs write pages for selected rows only.
                     If My.Settings.selectAllWhenRead Then
-                        .SelectAll()
+                        For Each row As DataGridViewRow In .Rows
+                            row.Selected = True
+                        Next
                     End If
                     For i1 = 0 To cnt_HeaderCol - 1
                         DGVSub.Columns(i1).HeaderText = arr_strColTitleat(i1)
@@ -1467,7 +1475,23 @@ EndProc:
         ' sortColIndex is shared state, and PointCsvMain reads it to know that a binding exists.
         RowComparer.sortColIndex = lc_colIndex
 
-        DGVSub.Sort(New RowComparer(SortOrder.Ascending))
+        ' DataGridView.Sort(IComparer) refuses a data-bound grid, so the rows are ordered with
+        ' RowComparer here and their values are written back to the bound DataTable in that
+        ' order, after the sort that the header click gave the view is cleared.
+        Dim rows As New ArrayList
+        For Each r As DataGridViewRow In DGVSub.Rows
+            If Not r.IsNewRow Then rows.Add(r)
+        Next
+        rows.Sort(New RowComparer(SortOrder.Ascending))
+        Dim values As New ArrayList
+        For Each r As DataGridViewRow In rows
+            values.Add(CType(r.DataBoundItem, DataRowView).Row.ItemArray)
+        Next
+        Dim dt As DataTable = DGVSub.DataSource
+        dt.DefaultView.Sort = ""
+        For i As Integer = 0 To values.Count - 1
+            dt.Rows(i).ItemArray = values(i)
+        Next
 
         For iSubHeaderColCnt As Integer = 0 To DGVSub.ColumnCount - 1
             Dim cellColor As Color = Color.White
