@@ -62,8 +62,11 @@ Friend Module Ui
                End Sub
     End Function
 
+    ''' <summary>Presses a button of the overwrite dialog; any other dialog is closed.</summary>
     Friend Function Press(ByVal button As Func(Of frmConfirmOverwrite, Button)) As Action(Of Form)
-        Return Sub(f) button(CType(f, frmConfirmOverwrite)).PerformClick()
+        Return Sub(f)
+                   If TypeOf f Is frmConfirmOverwrite Then button(CType(f, frmConfirmOverwrite)).PerformClick() Else f.Close()
+               End Sub
     End Function
 
 End Module
