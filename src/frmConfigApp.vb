@@ -84,8 +84,16 @@ Public Class frmConfigApp
             .extOutput = ".html;.htm;.shtml;.php;.asp;"
         End With
 
-        ' Bound checkboxes and text boxes follow the reset settings by themselves; the radio
-        ' buttons do not, so Load is rerun to show "lineno".
+        ' Mono does not refresh the bound checkboxes and text boxes when the settings change, so
+        ' each binding reads its setting again; the radio buttons are not bound, so Load is rerun
+        ' to show "lineno".
+        For Each box As GroupBox In New GroupBox() {GroupBox1, GroupBox2, GroupBox3}
+            For Each ctl As Control In box.Controls
+                For Each b As Binding In ctl.DataBindings
+                    b.ReadValue()
+                Next
+            Next
+        Next
         frmConfigApp_Load(Nothing, Nothing)
     End Sub
 End Class

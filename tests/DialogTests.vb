@@ -112,18 +112,20 @@ Public Class DialogTests
 
         Settings.extCsv = "*.x;"
         Settings.warnUnmatchCharset = False
-        Dim keptOnNo As Boolean
+        Dim keptOnNo, shownAfterReset As Boolean
         Using New DialogAnswers(Sub(f)
                                     Dim config As frmConfigApp = CType(f, frmConfigApp)
                                     config.btnInitialize.PerformClick()
                                     keptOnNo = Settings.extCsv = "*.x;"
                                     config.btnInitialize.PerformClick()
+                                    shownAfterReset = config.chkWarnUnmatchCharset.Checked
                                     config.btnClose.PerformClick()
                                 End Sub, Reply(DialogResult.No), Reply(DialogResult.Yes))
             main.アプリケーション設定ToolStripMenuItem.PerformClick()
         End Using
 
         Assert.True(keptOnNo)
+        Assert.True(shownAfterReset)
         Assert.Equal({"*.csv;*.tab;*.txt;", "True", "lineno"}, {Settings.extCsv, Settings.warnUnmatchCharset.ToString, Settings.outputNameRule})
     End Sub
 
