@@ -4,13 +4,7 @@ Public Class AdvancedModeTests
 
     ''' <summary>Advanced mode with main CSV, template, output folder and sub CSV chosen as a user does.</summary>
     Private Shared Function OpenAdvanced(ByVal dir As String, ByVal out As String) As frmMain
-        Dim main As frmMain = NewMain()
-        main.アドバンスToolStripMenuItem.PerformClick()
-        main.txtOutputPath.Text = out
-        Using New DialogAnswers(PickFile(Path.Combine(dir, "main.csv")), PickFile(Path.Combine(dir, "page.html")))
-            main.btnPointCsvMain.PerformClick()
-            main.btnPointHtmlTemplate.PerformClick()
-        End Using
+        Dim main As frmMain = OpenMain(Path.Combine(dir, "main.csv"), Path.Combine(dir, "page.html"), out, advanced:=True)
         main.tabCsv.SelectedTab = main.tabSub
         Using New DialogAnswers(PickFile(Path.Combine(dir, "sub.csv")))
             main.btnPointCsvSub.PerformClick()
@@ -31,14 +25,6 @@ Public Class AdvancedModeTests
             main.btnLink.PerformClick()
         End Using
     End Sub
-
-    Private Shared Function Execute(ByVal main As frmMain, ByVal ParamArray replies() As Action(Of Form)) As List(Of String)
-        Dim answers As New DialogAnswers(replies)
-        Using answers
-            main.btnExec.PerformClick()
-        End Using
-        Return answers.Captions
-    End Function
 
     <Fact>
     Public Sub AdvancedRunRepeatsSubBlockForLinkedRows()

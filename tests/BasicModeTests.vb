@@ -32,21 +32,13 @@ Public Class BasicModeTests
     Public Sub BasicRunWritesSelectedRowsAndIndex()
         Dim dir As String = NewFolder("data.csv", CsvText, "page.html", "<p>{name}:{price}</p>")
         Dim out As String = NewFolder()
-        Dim main As frmMain = NewMain()
-        main.txtOutputPath.Text = out
-        Using New DialogAnswers(PickFile(Path.Combine(dir, "data.csv")), PickFile(Path.Combine(dir, "page.html")))
-            main.btnPointCsvMain.PerformClick()
-            main.btnPointHtmlTemplate.PerformClick()
-        End Using
+        Dim main As frmMain = OpenMain(Path.Combine(dir, "data.csv"), Path.Combine(dir, "page.html"), out)
         main.cboCharsetHtmlTemplate.Text = "UTF-8（BOM付き）"
         main.DGVMain.Rows(0).Selected = False
 
-        Dim answers As New DialogAnswers(Reply(DialogResult.Yes), Reply(DialogResult.OK))
-        Using answers
-            main.btnExec.PerformClick()
-        End Using
+        Dim captions As List(Of String) = Execute(main, Reply(DialogResult.Yes), Reply(DialogResult.OK))
 
-        Assert.Equal({"確認", "通知"}, answers.Captions)
+        Assert.Equal({"確認", "通知"}, captions)
         Assert.False(File.Exists(Path.Combine(out, "1.html")))
         Dim page As Byte() = File.ReadAllBytes(Path.Combine(out, "2.html"))
         Assert.Equal(New Byte() {&HEF, &HBB, &HBF}, page.Take(3).ToArray())

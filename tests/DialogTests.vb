@@ -4,24 +4,15 @@ Public Class DialogTests
     ''' <summary>Basic mode with a three-row CSV and a template chosen as a user does.</summary>
     Private Shared Function OpenBasic(ByVal out As String) As frmMain
         Dim dir As String = NewFolder("data.csv", Lines("name,price", "りんご,100", "みかん,80", "ぶどう,300"), "page.html", "<p>{name}</p>")
-        Dim main As frmMain = NewMain()
-        main.txtOutputPath.Text = out
-        Using New DialogAnswers(PickFile(Path.Combine(dir, "data.csv")), PickFile(Path.Combine(dir, "page.html")))
-            main.btnPointCsvMain.PerformClick()
-            main.btnPointHtmlTemplate.PerformClick()
-        End Using
-        Return main
+        Return OpenMain(Path.Combine(dir, "data.csv"), Path.Combine(dir, "page.html"), out)
     End Function
 
-    Private Shared Function Execute(ByVal main As frmMain, ByVal ParamArray overwriteReplies() As Action(Of Form)) As List(Of String)
+    ''' <summary>Presses 実行, answers はい, gives the overwrite dialogs their replies, then closes the notice.</summary>
+    Private Shared Function ExecuteAnswering(ByVal main As frmMain, ByVal ParamArray overwriteReplies() As Action(Of Form)) As List(Of String)
         Dim replies As New List(Of Action(Of Form)) From {Reply(DialogResult.Yes)}
         replies.AddRange(overwriteReplies)
         replies.Add(Reply(DialogResult.OK))
-        Dim answers As New DialogAnswers(replies.ToArray())
-        Using answers
-            main.btnExec.PerformClick()
-        End Using
-        Return answers.Captions
+        Return Execute(main, replies.ToArray())
     End Function
 
     <Fact>
@@ -62,7 +53,7 @@ Public Class DialogTests
                                 End Sub)
             main.出力ファイル名設定ToolStripMenuItem.PerformClick()
         End Using
-        Execute(main)
+        ExecuteAnswering(main)
         Assert.True(stayedOpen)
         Assert.Equal({"p_7.html", "p_8.html", "p_9.html"}, {"p_7.html", "p_8.html", "p_9.html"}.Where(Function(n) File.Exists(Path.Combine(out, n))).ToArray())
 
@@ -74,7 +65,7 @@ Public Class DialogTests
                                 End Sub)
             main.出力ファイル名設定ToolStripMenuItem.PerformClick()
         End Using
-        Execute(main)
+        ExecuteAnswering(main)
         Assert.Equal("<p>みかん</p>", File.ReadAllText(Path.Combine(out, "p_80.html")))
     End Sub
 
@@ -83,16 +74,16 @@ Public Class DialogTests
         Dim out As String = NewFolder("1.html", "old", "2.html", "old", "3.html", "old")
         Dim main As frmMain = OpenBasic(out)
 
-        Execute(main, Press(Function(d) d.btnYes), Press(Function(d) d.btnNo), Press(Function(d) d.btnRename))
+        ExecuteAnswering(main, Press(Function(d) d.btnYes), Press(Function(d) d.btnNo), Press(Function(d) d.btnRename))
         Assert.Equal({"<p>りんご</p>", "old", "old", "<p>ぶどう</p>"},
                      {"1.html", "2.html", "3.html", "3.html(2)"}.Select(Function(n) File.ReadAllText(Path.Combine(out, n))).ToArray())
 
-        Dim captions As List(Of String) = Execute(main, Press(Function(d) d.btnAllRename))
+        Dim captions As List(Of String) = ExecuteAnswering(main, Press(Function(d) d.btnAllRename))
         Assert.Equal(3, captions.Count)
         Assert.True(File.Exists(Path.Combine(out, "3.html(2)(2)")))
 
         File.WriteAllText(Path.Combine(out, "1.html"), "old")
-        Execute(main, Press(Function(d) d.btnCancel))
+        ExecuteAnswering(main, Press(Function(d) d.btnCancel))
         Assert.Equal("old", File.ReadAllText(Path.Combine(out, "1.html")))
         Assert.False(File.Exists(Path.Combine(out, "2.html(2)(2)")))
         Assert.DoesNotContain(".html", File.ReadAllText(Path.Combine(out, "_index.html")).Replace("_index.html", ""))

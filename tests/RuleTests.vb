@@ -6,17 +6,10 @@ Public Class RuleTests
         Dim parent As String = NewFolder()
         Dim out As String = Path.Combine(parent, "out")
         Directory.CreateDirectory(out)
-        Dim main As frmMain = NewMain()
-        main.txtOutputPath.Text = out
-        Using New DialogAnswers(PickFile(Path.Combine(dir, "data.csv")), PickFile(Path.Combine(dir, "page.html")))
-            main.btnPointCsvMain.PerformClick()
-            main.btnPointHtmlTemplate.PerformClick()
-        End Using
+        Dim main As frmMain = OpenMain(Path.Combine(dir, "data.csv"), Path.Combine(dir, "page.html"), out)
         Settings.outputPrefix = "..\"
 
-        Using New DialogAnswers(Reply(DialogResult.Yes), Reply(DialogResult.OK))
-            main.btnExec.PerformClick()
-        End Using
+        Execute(main, Reply(DialogResult.Yes), Reply(DialogResult.OK))
 
         Assert.Equal({"_index.html"}, Directory.GetFileSystemEntries(out).Select(Function(p) Path.GetFileName(p)).ToArray())
         Assert.Equal({out}, Directory.GetFileSystemEntries(parent))

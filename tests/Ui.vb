@@ -27,6 +27,27 @@ Friend Module Ui
         Return main
     End Function
 
+    ''' <summary>A new main window with the main CSV and the template chosen in the file dialogs and the output folder typed in.</summary>
+    Friend Function OpenMain(ByVal csv As String, ByVal template As String, ByVal out As String, Optional ByVal advanced As Boolean = False) As frmMain
+        Dim main As frmMain = NewMain()
+        If advanced Then main.アドバンスToolStripMenuItem.PerformClick()
+        main.txtOutputPath.Text = out
+        Using New DialogAnswers(PickFile(csv), PickFile(template))
+            main.btnPointCsvMain.PerformClick()
+            main.btnPointHtmlTemplate.PerformClick()
+        End Using
+        Return main
+    End Function
+
+    ''' <summary>Presses 実行 and answers its dialogs with the replies; returns the dialogs' captions.</summary>
+    Friend Function Execute(ByVal main As frmMain, ByVal ParamArray replies() As Action(Of Form)) As List(Of String)
+        Dim answers As New DialogAnswers(replies)
+        Using answers
+            main.btnExec.PerformClick()
+        End Using
+        Return answers.Captions
+    End Function
+
     Friend Function CallPrivate(ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
         Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, args)
     End Function
