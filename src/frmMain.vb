@@ -1732,6 +1732,7 @@ EndProc:
         Else
             Return
         End If
+        controlControls()
 
 
     End Sub

@@ -53,6 +53,19 @@ Public Class BasicModeTests
     End Sub
 
     <Fact>
+    Public Sub TemplateFolderButtonEnablesRunIntoThatFolder()
+        Dim dir As String = NewFolder("data.csv", CsvText, "page.html", "<p>{name}</p>")
+        Dim main As frmMain = OpenMain(Path.Combine(dir, "data.csv"), Path.Combine(dir, "page.html"), "")
+
+        main.btnCopyPath.PerformClick()
+        Execute(main, Reply(DialogResult.Yes), Reply(DialogResult.OK))
+
+        Assert.Equal(dir, main.txtOutputPath.Text)
+        Assert.Equal("<p>みかん</p>", File.ReadAllText(Path.Combine(dir, "2.html")))
+        Assert.True(File.Exists(Path.Combine(dir, "_index.html")))
+    End Sub
+
+    <Fact>
     Public Sub GetCodeTellsJapaneseEncodingsAndRefusesBinary()
         Dim text As String = "日本語の文章です。テンプレートを置き換えます。"
         Dim bom As Boolean

@@ -120,4 +120,20 @@ Public Class DialogTests
         Assert.Equal({"*.csv;*.tab;*.txt;", "True", "lineno"}, {Settings.extCsv, Settings.warnUnmatchCharset.ToString, Settings.outputNameRule})
     End Sub
 
+    ''' <summary>A setting chosen before the exit is still chosen at the next start, with the others at their defaults, in a new user folder.</summary>
+    <Fact>
+    Public Sub SavedSettingsComeBackAtNextStart()
+        Dim dataHome As String = Environment.GetEnvironmentVariable("XDG_DATA_HOME")
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", NewFolder())
+        Try
+            Dim firstRun As New Global.HtmlTempla.My.MySettings()
+            firstRun.appMode = "advanced"
+            firstRun.Save()
+            Dim nextRun As New Global.HtmlTempla.My.MySettings()
+            Assert.Equal({"ＨＴＭＬてんぷら", "advanced", "True"}, {nextRun.appName, nextRun.appMode, nextRun.warnUnmatchCharset.ToString})
+        Finally
+            Environment.SetEnvironmentVariable("XDG_DATA_HOME", dataHome)
+        End Try
+    End Sub
+
 End Class
