@@ -147,7 +147,7 @@ Public Class clsDetectEncode
         ElseIf SevenBitLetterCount > EucJpLetterCount AndAlso SevenBitLetterCount > Utf8LetterCount Then
             Return System.Text.Encoding.GetEncoding(932)
         ElseIf Utf8LetterCount > EucJpLetterCount AndAlso Utf8LetterCount > SevenBitLetterCount Then
-            If F_Length >= 3 AndAlso Hex$(byts(0)) = "EF" And Hex$(byts(1)) = "BB" And Hex$(byts(2)) = "BF" Then
+            If F_Length >= 3 AndAlso Hex$(byts(0)) = "EF" AndAlso Hex$(byts(1)) = "BB" AndAlso Hex$(byts(2)) = "BF" Then
                 lc_BOM = True
             End If
             Return System.Text.Encoding.UTF8

@@ -249,8 +249,9 @@ Public Class frmConfigLink
         For i = 1 To My.Settings.numLinks
             Dim coltext_main As String = My.Settings("linkColMain" & i.ToString).ToString
             Dim coltext_sub As String = My.Settings("linkColSub" & i.ToString).ToString
-            ' A stored name must still exist in the grid, or the name lookup returns Nothing and
-            ' reading HeaderText throws.
+            ' A pair whose stored names are no longer both in the grids, as after reading a file
+            ' with fewer columns, is left out.
+            If Not frmMain.DGVMain.Columns.Contains(coltext_main) OrElse Not frmMain.DGVSub.Columns.Contains(coltext_sub) Then Continue For
             Dim mainHead As String = frmMain.DGVMain.Columns(coltext_main).HeaderText
             Dim subHead As String = frmMain.DGVSub.Columns(coltext_sub).HeaderText
 

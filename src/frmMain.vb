@@ -367,9 +367,10 @@ Partial Public Class frmMain
         chkFirstRecIsTitleMain.Checked = My.Settings.regardTopLineIsColName
         chkFirstRecIsTitleSub.Checked = My.Settings.regardTopLineIsColName
 
-        ' Only the local appmode is forced to basic; My.Settings.appMode keeps its stored value.
+        ' The stored mode is forced to basic too, as controlControls, finalCheck and 実行 read it.
         If My.Settings.SupportModeChange = False Then
             appmode = "basic"
+            My.Settings.appMode = appmode
             CSVToolStripMenuItemSub.Enabled = False
             アドバンスToolStripMenuItem.Enabled = False
         End If
@@ -780,7 +781,7 @@ Partial Public Class frmMain
     ''' 置換処理
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub replaceHtmlBasic()
+    Private Function replaceHtmlBasic() As Boolean
         Try
             '-----------------------------------------
             Dim encodeHtLoad As System.Text.Encoding
@@ -956,14 +957,16 @@ EndProc:
             debugprint(New String("-", 20))
             debugprint("処理終了" & Format(Now, "yyyy/MM/dd HH:mm:ss"))
             debugprint(New String("-", 20))
+            Return True
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            Return False
         Finally
         End Try
-    End Sub
+    End Function
 
-    Private Sub replaceHtmlAdvance()
+    Private Function replaceHtmlAdvance() As Boolean
         Try
 
             '-----------------------------------------
@@ -1007,7 +1010,7 @@ EndProc:
             ' method test for a missing marker.
             If Regex.Match(r1, Regex.Escape("{#sub}")) Is Match.Empty Then
                 MessageBox.Show("CSV（メイン）の中にサブセクション{#sub}が定義されていません", "警告", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Return
+                Return False
             End If
 
             ' Splits the template around one {#sub}…{#/sub} pair. For "A{#sub}B{#/sub}C" the head
@@ -1020,7 +1023,7 @@ EndProc:
             mHtml = Regex.Match(r1, r_sub_regex, RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             If mHtml Is Match.Empty Then
                 MessageBox.Show("CSV（メイン）の中にサブセクション{#/sub}が定義されていません", "警告", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Return
+                Return False
             End If
             r_sub_content = mHtml.Groups(2).Value
 
@@ -1212,13 +1215,15 @@ EndProc:
             debugprint(New String("-", 20))
             debugprint("処理終了" & Format(Now, "yyyy/MM/dd HH:mm:ss"))
             debugprint(New String("-", 20))
+            Return True
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            Return False
         Finally
         End Try
 
-    End Sub
+    End Function
 
     ''' <summary>
     ''' 文字コードオプションの表示名から値を取得
@@ -1384,11 +1389,12 @@ EndProc:
         Dim sel2 As DialogResult
         sel2 = MessageBox.Show(message1, "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
         If sel2 = Windows.Forms.DialogResult.No Then Return
-        ' The stored setting chooses the run type, not the local mode used by readSettings.
+        ' The stored setting chooses the run type, not the local mode used by readSettings. A run
+        ' that stopped on an error or a warning has shown it, and gets no notice of success.
         If My.Settings.appMode = "basic" Then
-            replaceHtmlBasic()
+            If Not replaceHtmlBasic() Then Return
         Else
-            replaceHtmlAdvance()
+            If Not replaceHtmlAdvance() Then Return
         End If
 
         MessageBox.Show("処理が正常に終了しました", "通知", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
@@ -1663,7 +1669,7 @@ EndProc:
         btnPointCsvSub.Enabled = bfControlEnabled
 
 
-        CSVToolStripMenuItemSub.Enabled = bfControlEnabled
+        CSVToolStripMenuItemSub.Enabled = bfControlEnabled And My.Settings.SupportModeChange
         If mode = "basic" Then
             bfControlEnabled = CountMainRecord > 0 And _
                             txtHtmlTemplate.Text <> "" And _
@@ -1682,10 +1688,11 @@ EndProc:
         btnExec.Enabled = bfControlEnabled
         実行ToolStripMenuItem.Enabled = bfControlEnabled
 
-        ' Only the menu item for the mode not in use can be clicked.
+        ' Only the menu item for the mode not in use can be clicked, and advanced mode only where
+        ' mode changes are supported.
         bfControlEnabled = (mode = "basic")
         ベーシックToolStripMenuItem.Enabled = Not bfControlEnabled
-        アドバンスToolStripMenuItem.Enabled = bfControlEnabled
+        アドバンスToolStripMenuItem.Enabled = bfControlEnabled And My.Settings.SupportModeChange
         Dim frmText As String
 
         If mode = "basic" Then

@@ -27,8 +27,8 @@ Public Class frmOutputName
         End If
 
 
-        ' With "autono", a blank or non-numeric start number returns here, so the dialog stays
-        ' open and nothing is saved.
+        ' With "autono", a blank start number or one that is not a whole number an Integer holds
+        ' returns here, so the dialog stays open and nothing is saved.
         If rbtAutono.Checked = True Then
             wRule = "autono"
 
@@ -38,7 +38,7 @@ Public Class frmOutputName
             End If
 
             ' 開始番号 Numeric check
-            If Not IsNumeric(txtStartno.Text) Then
+            If Not Integer.TryParse(txtStartno.Text, Nothing) Then
                 Exit Sub
             End If
 
@@ -56,12 +56,12 @@ Public Class frmOutputName
             wRule = "colval"
         End If
 
-        ' Prefix, start number and column are saved whatever rule is chosen. A non-numeric start
-        ' number is stored as 1.
+        ' Prefix, start number and column are saved whatever rule is chosen. A start number that is
+        ' not a whole number an Integer holds is stored as 1.
         My.Settings.outputPrefix = txtPrefix.Text
         My.Settings.outputNameRule = wRule
 
-        If IsNumeric(txtStartno.Text) Then
+        If Integer.TryParse(txtStartno.Text, Nothing) Then
             My.Settings.outputStartno = Integer.Parse(txtStartno.Text)
         Else
             My.Settings.outputStartno = 1

@@ -12,13 +12,13 @@ Public Class AdvancedModeTests
         Return main
     End Function
 
-    ''' <summary>Links the first main column to the first sub column in リンク設定.</summary>
-    Private Shared Sub LinkFirstColumns(ByVal main As frmMain)
+    ''' <summary>Links the first main column to the first (or the given) sub column in リンク設定.</summary>
+    Private Shared Sub LinkFirstColumns(ByVal main As frmMain, Optional ByVal subColumn As Integer = 0)
         Using New DialogAnswers(Sub(f)
                                     Dim link As frmConfigLink = CType(f, frmConfigLink)
                                     link.lstCandidateMain.SelectedIndex = 0
                                     link.btmAdd.PerformClick()
-                                    link.cboCandidateSub.SelectedIndex = 0
+                                    link.cboCandidateSub.SelectedIndex = subColumn
                                     link.btmBind.PerformClick()
                                     link.btnOK.PerformClick()
                                 End Sub)
@@ -67,10 +67,31 @@ Public Class AdvancedModeTests
         Dim main As frmMain = OpenAdvanced(dir, out)
         LinkFirstColumns(main)
 
-        Dim captions As List(Of String) = Execute(main, Reply(DialogResult.Yes), Reply(DialogResult.OK), Reply(DialogResult.OK))
+        Dim captions As List(Of String) = Execute(main, Reply(DialogResult.Yes), Reply(DialogResult.OK))
 
-        Assert.Equal({"確認", "警告", "通知"}, captions)
+        Assert.Equal({"確認", "警告"}, captions)
         Assert.Empty(Directory.GetFiles(out))
+    End Sub
+
+    <Fact>
+    Public Sub LinkDialogLeavesOutPairOfColumnNoLongerRead()
+        Dim dir As String = NewFolder("main.csv", Lines("id,name", "A1,Alice"), "sub.csv", Lines("id,item", "A1,cup"),
+                                      "narrow.csv", Lines("id", "A1"), "page.html", "{#sub}{id}{#/sub}")
+        Dim main As frmMain = OpenAdvanced(dir, NewFolder())
+        LinkFirstColumns(main, subColumn:=1)
+        Using New DialogAnswers(PickFile(Path.Combine(dir, "narrow.csv")))
+            main.btnPointCsvSub.PerformClick()
+        End Using
+
+        Dim pairs As Integer = -1
+        Using New DialogAnswers(Sub(f)
+                                    pairs = CType(f, frmConfigLink).lsvLink.Items.Count
+                                    f.Close()
+                                End Sub)
+            main.btnLink.PerformClick()
+        End Using
+
+        Assert.Equal(0, pairs)
     End Sub
 
     <Fact>

@@ -10,6 +10,9 @@ Public Class BasicModeTests
 
         Assert.False(main.tabCsv.TabPages.Contains(main.tabSub))
         Assert.Equal(Settings.appName & "(ベーシックモード)", main.Text)
+
+        main = NewMain(supportModeChange:=False)
+        Assert.False(main.アドバンスToolStripMenuItem.Enabled)
     End Sub
 
     <Fact>
@@ -78,6 +81,7 @@ Public Class BasicModeTests
         Assert.Equal(65001, clsDetectEncode.GetCode(Encoding.UTF8.GetPreamble().Concat(Encoding.UTF8.GetBytes(text)).ToArray(), bom).CodePage)
         Assert.True(bom)
         Assert.Null(clsDetectEncode.GetCode(New Byte() {&H41, &H1, &H2, &HFF}, bom))
+        Assert.Equal(65001, clsDetectEncode.GetCode(Encoding.UTF8.GetBytes("ß"), bom).CodePage)
     End Sub
 
 End Class

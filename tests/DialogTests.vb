@@ -47,6 +47,9 @@ Public Class DialogTests
                                     names.txtStartno.Text = ""
                                     names.btnClose.PerformClick()
                                     stayedOpen = names.Visible
+                                    names.txtStartno.Text = "1.5"
+                                    names.btnClose.PerformClick()
+                                    stayedOpen = stayedOpen And names.Visible
                                     names.txtStartno.Text = "7"
                                     names.txtPrefix.Text = "p_"
                                     names.btnClose.PerformClick()

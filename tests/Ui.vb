@@ -16,9 +16,10 @@ Friend Module Ui
         End Get
     End Property
 
-    ''' <summary>A new main window on the default instance, with every setting at its default.</summary>
-    Friend Function NewMain() As frmMain
+    ''' <summary>A new main window on the default instance, with every setting at its default but SupportModeChange.</summary>
+    Friend Function NewMain(Optional ByVal supportModeChange As Boolean = True) As frmMain
         Settings.Reset()
+        Settings.SupportModeChange = supportModeChange
         RowComparer.sortColIndex = -1
         Global.HtmlTempla.My.MyProject.Forms.frmMain = Nothing
         Dim main As frmMain = Global.HtmlTempla.My.MyProject.Forms.frmMain
@@ -102,6 +103,7 @@ Friend Class DialogAnswers
     Public ReadOnly Captions As New List(Of String)
     Private ReadOnly replies As New Queue(Of Action(Of Form))
     Private ReadOnly answered As New List(Of Form)
+    Private failure As Exception
     Private WithEvents timer As New Timer With {.Interval = 50}
 
     Public Sub New(ByVal ParamArray replyList() As Action(Of Form))
@@ -119,8 +121,16 @@ Friend Class DialogAnswers
                 AddHandler f.VisibleChanged, AddressOf dialog_VisibleChanged
                 Captions.Add(f.Text)
                 Dim answer As Action(Of Form) = If(replies.Count > 0, replies.Dequeue(), Sub(d) d.Close())
-                ' Posted rather than run here, so a dialog that the answer opens is answered too.
-                f.BeginInvoke(answer, f)
+                ' Posted rather than run here, so a dialog that the answer opens is answered too. An
+                ' answer that throws closes its dialog, and Dispose throws that exception again.
+                f.BeginInvoke(Sub()
+                                  Try
+                                      answer(f)
+                                  Catch ex As Exception
+                                      failure = ex
+                                      f.Close()
+                                  End Try
+                              End Sub)
                 Return
             End If
         Next
@@ -137,6 +147,7 @@ Friend Class DialogAnswers
 
     Public Sub Dispose() Implements IDisposable.Dispose
         timer.Dispose()
+        If failure IsNot Nothing Then Throw failure
     End Sub
 
 End Class
