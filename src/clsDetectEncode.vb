@@ -11,7 +11,7 @@ Public Class clsDetectEncode
 
         Dim NonLetterCount As Integer = 0       '制御文字の数
         Dim UnicodeCount As Integer = 0         'Unicode内の制御文字の数
-        Dim SevenBitLetterCount As Integer = 0  'Shift_JISのデータ数(全角)
+        Dim ShiftJisLetterCount As Integer = 0  'Shift_JISのデータ数(全角)
         Dim EucJpLetterCount As Integer = 0     'EUC-JPのデータ数(全角)
         Dim Utf8LetterCount As Integer = 0      'UTF-8の数データ数(全角)
         'BOM付チェック
@@ -98,7 +98,7 @@ Public Class clsDetectEncode
             If (a >= &H81 AndAlso a <= &H9F) OrElse (a >= &HE0 AndAlso a <= &HFC) Then
                 '第1バイトなら第2バイトが0x40から0xFCかどうかの確認
                 If (b >= &H40 AndAlso b <= &H7E) OrElse (b >= &H80 AndAlso b <= &HFC) Then
-                    SevenBitLetterCount = SevenBitLetterCount + 2
+                    ShiftJisLetterCount = ShiftJisLetterCount + 2
                     ' Skipping the trail byte stops it from being read again as a lead byte, so
                     ' each byte is counted at most once.
                     j = j + 1
@@ -142,11 +142,11 @@ Public Class clsDetectEncode
         Next j
 
         '文字数の一番多いコードに決定する
-        If EucJpLetterCount > SevenBitLetterCount AndAlso EucJpLetterCount > Utf8LetterCount Then
+        If EucJpLetterCount > ShiftJisLetterCount AndAlso EucJpLetterCount > Utf8LetterCount Then
             Return System.Text.Encoding.GetEncoding(51932)
-        ElseIf SevenBitLetterCount > EucJpLetterCount AndAlso SevenBitLetterCount > Utf8LetterCount Then
+        ElseIf ShiftJisLetterCount > EucJpLetterCount AndAlso ShiftJisLetterCount > Utf8LetterCount Then
             Return System.Text.Encoding.GetEncoding(932)
-        ElseIf Utf8LetterCount > EucJpLetterCount AndAlso Utf8LetterCount > SevenBitLetterCount Then
+        ElseIf Utf8LetterCount > EucJpLetterCount AndAlso Utf8LetterCount > ShiftJisLetterCount Then
             If F_Length >= 3 AndAlso Hex$(byts(0)) = "EF" AndAlso Hex$(byts(1)) = "BB" AndAlso Hex$(byts(2)) = "BF" Then
                 lc_BOM = True
             End If
