@@ -13,7 +13,7 @@ Public Class frmConfigLink
     ''' <summary>
     '''         フォームのロードイベント時処理を行う
     ''' </summary>
-    Private Sub frmConfigDataBind_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmConfigLink_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '設定読み込み
         Call readSetting()
 
