@@ -68,7 +68,7 @@ Partial Public Class frmMain
                         MessageBox.Show("自動判別不可能のため文字コードはUTF-8として読み込みます。", "警告", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         _EncodeType = Encoding.UTF8
                     End If
-                    Dim lc_nowEncodeName As Integer = _EncodeType.CodePage  ''対象のエンコード名を格納する
+                    Dim lc_nowCodePage As Integer = _EncodeType.CodePage  ''対象のコードページを格納する
 
                     Dim contents As String = _EncodeType.GetString(readByteData)
                     ' Matches a meta tag whose charset value is followed directly by a double
@@ -88,7 +88,7 @@ Partial Public Class frmMain
                     ' Only these three code pages map to a combo label. For any other,
                     ' dispEncodeName stays empty and the combo selection is left as the user set
                     ' it.
-                    Select Case lc_nowEncodeName
+                    Select Case lc_nowCodePage
                         Case Encoding.GetEncoding("EUC-JP").CodePage
                             dispEncodeName = "EUC-JP"
                         Case Encoding.GetEncoding("SHIFT_JIS").CodePage
@@ -170,7 +170,7 @@ Partial Public Class frmMain
                         MessageBox.Show("自動判別不可能のため文字コードはUTF-8として読み込みます。", "警告", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         _EncodeType = Encoding.UTF8
                     End If
-                    Dim lc_nowEncodeName As Integer = _EncodeType.CodePage  ''対象のエンコード名を格納する
+                    Dim lc_nowCodePage As Integer = _EncodeType.CodePage  ''対象のコードページを格納する
 
                     Dim contents As String = _EncodeType.GetString(readByteData)
                     Dim pattern As String = "<meta(\s)*([^>])*charset(\s)*=(\s)*(?<charset>([a-zA-Z0-9-_])*)""(\s)*>"
@@ -183,7 +183,7 @@ Partial Public Class frmMain
                     mHTML = Regex.Match(contents, pattern, RegexOptions.IgnoreCase)
                     metaEncodeName = mHTML.Groups("charset").Value
 
-                    Select Case lc_nowEncodeName
+                    Select Case lc_nowCodePage
                         Case Encoding.GetEncoding("EUC-JP").CodePage
                             dispEncodeName = "EUC-JP"
                         Case Encoding.GetEncoding("SHIFT_JIS").CodePage
@@ -250,7 +250,7 @@ Partial Public Class frmMain
                         MessageBox.Show("自動判別不可能のため文字コードはUTF-8として読み込みます。", "警告", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         _EncodeType = Encoding.UTF8
                     End If
-                    Dim lc_nowEncodeName As Integer = _EncodeType.CodePage  ''対象のエンコード名を格納する
+                    Dim lc_nowCodePage As Integer = _EncodeType.CodePage  ''対象のコードページを格納する
                     Dim contents As String = _EncodeType.GetString(readByteData)
                     Dim pattern As String = "<meta(\s)*([^>])*charset(\s)*=(\s)*(?<charset>([a-zA-Z0-9-_])*)""(\s)*>"
                     ''ファイルの中にMETAタグが。あればそこからCHRSETを抽出する
@@ -261,7 +261,7 @@ Partial Public Class frmMain
                     mHTML = Regex.Match(contents, pattern, RegexOptions.IgnoreCase)
                     metaEncodeName = mHTML.Groups("charset").Value
 
-                    Select Case lc_nowEncodeName
+                    Select Case lc_nowCodePage
                         Case Encoding.GetEncoding("EUC-JP").CodePage
                             dispEncodeName = "EUC-JP"
                         Case Encoding.GetEncoding("SHIFT_JIS").CodePage
