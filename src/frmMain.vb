@@ -1117,7 +1117,7 @@ EndProc:
                     For iRowSub As Integer = 0 To dv.Count - 1
                         Dim dgvSubrow As String = r_sub_content
 
-                        Dim dvrowview As DataRowView = CType(dv(iRowSub), DataRowView)
+                        Dim dvrowview As DataRowView = dv(iRowSub)
 
                         For iColCnt As Integer = 0 To DGVSub.ColumnCount - 1
                             ' Reads by DataTable column index. This lines up with
@@ -1373,8 +1373,7 @@ EndProc:
         ret = finalCheck()
         If ret > 0 Then
             lblStatus.Text = message1
-            Dim sel As DialogResult
-            sel = MessageBox.Show(message1, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show(message1, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Select Case ret
                 Case 1
                     tabCsv.SelectedTab = tabMain
