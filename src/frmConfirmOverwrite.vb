@@ -13,11 +13,11 @@ Public Class frmConfirmOverwrite
     ''' <summary>
     ''' This is RENAME plus the same 128 flag: 256+128=384.
     ''' </summary>
-    Public Shared ALLRENAME As integer = 384
+    Public Shared ALLRENAME As integer = RENAME + 128
     ''' <summary>
-    ''' Stays 0, equal to NONE, when the dialog is closed without pressing a button.
+    ''' Stays NONE when the dialog is closed without pressing a button.
     ''' </summary>
-    Public Result As Long = 0
+    Public Result As Long = NONE
 
     Private filename As String = ""
 

@@ -895,7 +895,7 @@ Partial Public Class frmMain
                     ' "3.html(2)(2)" if that also exists. An ALLRENAME kept in lc_ConfirmAnswer
                     ' keeps appending without asking again.
                     While System.IO.File.Exists(txtOutputPath.Text & "\" & outputFileName)
-                        Dim ans As Long = 0
+                        Dim ans As Long = frmConfirmOverwrite.NONE
                         If lc_ConfirmAnswer = frmConfirmOverwrite.NONE Then
                             ans = modCommon.ConfirmOverWrite(outputFileName)
                         Else
@@ -1175,7 +1175,7 @@ EndProc:
                     debugprint(lc_file_template & stmp_main & lc_main_content)
 
                     While System.IO.File.Exists(txtOutputPath.Text & "\" & outputFileName)
-                        Dim ans As Long = 0
+                        Dim ans As Long = frmConfirmOverwrite.NONE
                         If lc_ConfirmAnswer = frmConfirmOverwrite.NONE Then
                             ans = modCommon.ConfirmOverWrite(outputFileName)
                         Else
